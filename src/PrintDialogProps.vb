@@ -1,0 +1,118 @@
+''' <summary>
+''' A print dialog's design values, and the document they draw: the Printtext heading, then the
+''' table of the same form named by Printtable as a grid of its headers and cells, with the table's
+''' column widths, centred when TableOnCenter is Yes, inside the Padding margins, in the dialog's
+''' font and DialogColor. Rows that do not fit go on further pages.
+''' </summary>
+Public Class PrintDialogProps
+    Private ReadOnly owner As runPrD
+    Public Property Name As String
+    Public Property Tag As String
+    Public Property Index As String
+    Public Property X As String
+    Public Property Y As String
+    Public Property Copies As String
+    Public Property DialogColor As String
+    Public Property FontBold As String
+    Public Property FontFamily As String
+    Public Property FontItalic As String
+    Public Property FontSize As String
+    Public Property FontStrikeout As String
+    Public Property FontUnderline As String
+    Public Property FromPage As String
+    Public Property ToPage As String
+    Public Property PaddingBottom As String
+    Public Property PaddingLeft As String
+    Public Property PaddingRight As String
+    Public Property PaddingTop As String
+    Public Property PrintDocument As String
+    Public Property PrintObject As String
+    Public Property PrintPicture As String
+    Public Property PrintTable As String
+    Public Property PrintText As String
+    Public Property TableOnCenter As String
+    ''' <summary>The next row to draw, and the number of the page being drawn.</summary>
+    Private row, page As Integer
+
+    Public Sub New(owner As runPrD)
+        Me.owner = owner
+    End Sub
+
+    Public Sub ShowPrevDialog()
+        Using preview As New PrintPreviewDialog
+            preview.Document = owner.Document
+            preview.ShowDialog()
+        End Using
+    End Sub
+
+    ''' <summary>Shows the print dialog with Copies and the pages FromPage to ToPage, and prints on OK.</summary>
+    Public Sub ShowPrinDialog()
+        Using dialog As New System.Windows.Forms.PrintDialog
+            dialog.Document = owner.Document
+            dialog.AllowSomePages = True
+            dialog.PrinterSettings.Copies = CShort(Copies)
+            dialog.PrinterSettings.FromPage = CInt(FromPage)
+            dialog.PrinterSettings.ToPage = CInt(ToPage)
+            If dialog.ShowDialog() = DialogResult.OK Then owner.Document.Print()
+        End Using
+    End Sub
+
+    Public Sub BeginPrint(sender As Object, e As PrintEventArgs)
+        row = 0
+        page = 0
+    End Sub
+
+    ''' <summary>Draws the next page. Pages before FromPage, when only some pages print, are drawn on a scratch picture.</summary>
+    Public Sub PrintPage(sender As Object, e As PrintPageEventArgs)
+        Dim settings = e.PageSettings.PrinterSettings
+        Dim some = settings.PrintRange = PrintRange.SomePages
+        Using scratch As New Bitmap(1, 1), scratchGraphics = Graphics.FromImage(scratch)
+            Do
+                page += 1
+                DrawPage(If(some AndAlso page < settings.FromPage, scratchGraphics, e.Graphics), e.PageBounds)
+            Loop While some AndAlso page < settings.FromPage AndAlso row < Lines().Count
+        End Using
+        e.HasMorePages = row < Lines().Count AndAlso Not (some AndAlso page >= settings.ToPage)
+    End Sub
+
+    ''' <summary>The table's rows to print: every row but the empty new-row line.</summary>
+    Private Function Lines() As List(Of DataGridViewRow)
+        Return Table().Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList()
+    End Function
+
+    Private Function Table() As DataGridView
+        Return RunProj.GetObjFromUniqName(owner.MyObj.MyForm.obj.Props.Name & "." & PrintTable)
+    End Function
+
+    Private Sub DrawPage(g As Graphics, bounds As Rectangle)
+        Dim area = Rectangle.FromLTRB(bounds.Left + CInt(PaddingLeft), bounds.Top + CInt(PaddingTop), bounds.Right - CInt(PaddingRight), bounds.Bottom - CInt(PaddingBottom))
+        Dim columns = Table().Columns.Cast(Of DataGridViewColumn).ToList()
+        Dim rows = Lines()
+        Using font = ToFont(FontFamily, FontSize, FontBold, FontItalic, FontStrikeout, FontUnderline),
+              brush As New SolidBrush(ToColor(DialogColor)), pen As New Pen(ToColor(DialogColor))
+            Dim height = CInt(font.GetHeight(g)) + 4
+            Dim y = area.Top
+            If page = 1 Then
+                g.DrawString(PrintText, font, brush, area.Left, y)
+                y += height * 2
+            End If
+            Dim x0 = area.Left
+            If DaOrNet(TableOnCenter) Then x0 += (area.Width - columns.Sum(Function(c) c.Width)) \ 2
+            Dim drawRow = Sub(cells As IEnumerable(Of String))
+                              Dim x = x0
+                              For Each pair In columns.Zip(cells, Function(c, text) New With {c.Width, text})
+                                  Dim cell As New Rectangle(x, y, pair.Width, height)
+                                  g.DrawRectangle(pen, cell)
+                                  g.DrawString(pair.text, font, brush, RectangleF.op_Implicit(cell))
+                                  x += pair.Width
+                              Next
+                              y += height
+                          End Sub
+            drawRow(columns.Select(Function(c) c.HeaderText))
+            While row < rows.Count AndAlso y + height <= area.Bottom
+                drawRow(rows(row).Cells.Cast(Of DataGridViewCell).Select(Function(c) Convert.ToString(c.Value)))
+                row += 1
+            End While
+        End Using
+    End Sub
+End Class
