@@ -8,6 +8,22 @@ Public Class runF
     ''' <summary>The window state as built, kept as given.</summary>
     Public StatusTemp As String
     Public Shadows Event Created As EventHandler
+    Private closing As Boolean
+
+    ''' <summary>
+    ''' Raises FormClosing once at a time. A close handler calls Application.Exit, which asks every open
+    ''' form, this one too, whether it may close: the .NET Framework ignores an Exit made while
+    ''' exiting, Mono asks again, and this form answers from the close already under way.
+    ''' </summary>
+    Protected Overrides Sub OnFormClosing(e As FormClosingEventArgs)
+        If closing Then Return
+        closing = True
+        Try
+            MyBase.OnFormClosing(e)
+        Finally
+            closing = False
+        End Try
+    End Sub
 
     Public Shadows Sub Load()
         Props.Apply(Me)
