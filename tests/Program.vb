@@ -25,6 +25,11 @@ Public Module Program
         Return Find("Window1.Window1").Invoke(work)
     End Function
 
+    ''' <summary>Runs work on the program's thread.</summary>
+    Public Sub OnUi(work As Action)
+        Find("Window1.Window1").Invoke(work)
+    End Sub
+
     ''' <summary>Clicks the button with that unique name; each modal window the click opens goes, in turn, to the next answer.</summary>
     Public Sub Click(button As String, ParamArray answers As Action(Of Form)())
         OnUi(Function()
@@ -69,8 +74,8 @@ Public Module Program
                     End Function)
     End Function
 
-    ''' <summary>Shows the food table of Data base.xlsx again, as at the start.</summary>
+    ''' <summary>Shows the food table again as the start does, through Window1's Created handler. Each test that changes Table1 ends with it.</summary>
     Public Sub ShowFoodTable()
-        OnUi(Function() Find("Window1.Table1").Props.OpenExcel("Data base.xlsx", "Food list$"))
+        OnUi(Sub() Find("Window1.Window1").RaiseCreate())
     End Sub
 End Module
