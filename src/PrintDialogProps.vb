@@ -45,7 +45,10 @@ Public Class PrintDialogProps
         End Using
     End Sub
 
-    ''' <summary>Shows the print dialog with Copies and the pages FromPage to ToPage, and prints on OK.</summary>
+    ''' <summary>
+    ''' Shows the print dialog with Copies and the pages FromPage to ToPage, and prints on OK. Mono's
+    ''' preview leaves its own controller on the document, so the standard one is set again.
+    ''' </summary>
     Public Sub ShowPrinDialog()
         Using dialog As New System.Windows.Forms.PrintDialog
             dialog.Document = owner.Document
@@ -53,6 +56,7 @@ Public Class PrintDialogProps
             dialog.PrinterSettings.Copies = CShort(Copies)
             dialog.PrinterSettings.FromPage = CInt(FromPage)
             dialog.PrinterSettings.ToPage = CInt(ToPage)
+            owner.Document.PrintController = New StandardPrintController
             If dialog.ShowDialog() = DialogResult.OK Then owner.Document.Print()
         End Using
     End Sub
@@ -69,7 +73,7 @@ Public Class PrintDialogProps
         Using scratch As New Bitmap(1, 1), scratchGraphics = Graphics.FromImage(scratch)
             Do
                 page += 1
-                DrawPage(If(some AndAlso page < settings.FromPage, scratchGraphics, e.Graphics), e.PageBounds)
+                DrawPage(If(some AndAlso page < settings.FromPage, scratchGraphics, e.Graphics), e.PageBounds, Not CType(sender, PrintDocument).PrintController.IsPreview)
             Loop While some AndAlso page < settings.FromPage AndAlso row < Lines().Count
         End Using
         e.HasMorePages = row < Lines().Count AndAlso Not (some AndAlso page >= settings.ToPage)
@@ -84,16 +88,26 @@ Public Class PrintDialogProps
         Return RunProj.GetObjFromUniqName(owner.MyObj.MyForm.obj.Props.Name & "." & PrintTable)
     End Function
 
-    Private Sub DrawPage(g As Graphics, bounds As Rectangle)
+    ''' <summary>
+    ''' Lays the page out in hundredths of an inch, as the page bounds come. A preview draws it so; on
+    ''' a printer Mono places text in points whatever the page unit, so there it is drawn in points.
+    ''' </summary>
+    Private Sub DrawPage(g As Graphics, bounds As Rectangle, printer As Boolean)
+        Dim scale = 1.0F
+        If printer Then
+            g.PageUnit = GraphicsUnit.Point
+            scale = 0.72F
+        End If
+        Dim place = Function(x As Single, y As Single, width As Single, height As Single) New RectangleF(x * scale, y * scale, width * scale, height * scale)
         Dim area = Rectangle.FromLTRB(bounds.Left + CInt(PaddingLeft), bounds.Top + CInt(PaddingTop), bounds.Right - CInt(PaddingRight), bounds.Bottom - CInt(PaddingBottom))
         Dim columns = Table().Columns.Cast(Of DataGridViewColumn).ToList()
         Dim rows = Lines()
         Using font = ToFont(FontFamily, FontSize, FontBold, FontItalic, FontStrikeout, FontUnderline),
               brush As New SolidBrush(ToColor(DialogColor)), pen As New Pen(ToColor(DialogColor))
-            Dim height = CInt(font.GetHeight(g)) + 4
-            Dim y = area.Top
+            Dim height = font.GetHeight(100) + 4
+            Dim y As Single = area.Top
             If page = 1 Then
-                g.DrawString(PrintText, font, brush, area.Left, y)
+                g.DrawString(PrintText, font, brush, place(area.Left, y, area.Width, height))
                 y += height * 2
             End If
             Dim x0 = area.Left
@@ -101,9 +115,9 @@ Public Class PrintDialogProps
             Dim drawRow = Sub(cells As IEnumerable(Of String))
                               Dim x = x0
                               For Each pair In columns.Zip(cells, Function(c, text) New With {c.Width, text})
-                                  Dim cell As New Rectangle(x, y, pair.Width, height)
-                                  g.DrawRectangle(pen, cell)
-                                  g.DrawString(pair.text, font, brush, RectangleF.op_Implicit(cell))
+                                  Dim cell = place(x, y, pair.Width, height)
+                                  g.DrawRectangle(pen, cell.X, cell.Y, cell.Width, cell.Height)
+                                  g.DrawString(pair.text, font, brush, cell)
                                   x += pair.Width
                               Next
                               y += height
