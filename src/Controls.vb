@@ -8,7 +8,7 @@ Public Class runF
     ''' <summary>The window state as built, kept as given.</summary>
     Public StatusTemp As String
     Public Shadows Event Created As EventHandler
-    Private closing As Boolean
+    Private askingToClose As Boolean
 
     ''' <summary>
     ''' Raises FormClosing once at a time. A close handler calls Application.Exit, which asks every open
@@ -16,12 +16,12 @@ Public Class runF
     ''' exiting, Mono asks again, and this form answers from the close already under way.
     ''' </summary>
     Protected Overrides Sub OnFormClosing(e As FormClosingEventArgs)
-        If closing Then Return
-        closing = True
+        If askingToClose Then Return
+        askingToClose = True
         Try
             MyBase.OnFormClosing(e)
         Finally
-            closing = False
+            askingToClose = False
         End Try
     End Sub
 

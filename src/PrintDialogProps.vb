@@ -5,12 +5,8 @@
 ''' font and DialogColor. Rows that do not fit go on further pages.
 ''' </summary>
 Public Class PrintDialogProps
+    Inherits RunProps
     Private ReadOnly owner As runPrD
-    Public Property Name As String
-    Public Property Tag As String
-    Public Property Index As String
-    Public Property X As String
-    Public Property Y As String
     Public Property Copies As String
     Public Property DialogColor As String
     Public Property FontBold As String

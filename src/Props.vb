@@ -1,14 +1,19 @@
+''' <summary>What the Props of every run control and dialog hold: its name, tag, index and position.</summary>
+Public Class RunProps
+    Public Property Name As String
+    Public Property Tag As String
+    Public Property Index As String
+    Public Property X As String
+    Public Property Y As String
+End Class
+
 ''' <summary>
 ''' The design values every visible run control and form holds. Initial sets them all as text, then
 ''' Load hands the ones that change what the user sees to the control through Apply; the rest are
 ''' kept as given.
 ''' </summary>
 Public Class ControlProps
-    Public Property Name As String
-    Public Property Tag As String
-    Public Property Index As String
-    Public Property X As String
-    Public Property Y As String
+    Inherits RunProps
     Public Property Width As String
     Public Property Height As String
     Public Property Visible As String
@@ -187,12 +192,8 @@ End Class
 ''' FileName holds the chosen file afterwards.
 ''' </summary>
 Public Class FileDialogProps
+    Inherits RunProps
     Private ReadOnly dialog As FileDialog
-    Public Property Name As String
-    Public Property Tag As String
-    Public Property Index As String
-    Public Property X As String
-    Public Property Y As String
     Public Property CheckFileExists As String
     Public Property CheckPathExists As String
     Public Property DefaultExt As String
