@@ -43,7 +43,7 @@ Public Class TableProps
 
     Public Overrides Sub Apply(c As Control)
         MyBase.Apply(c)
-        grid.BackgroundColor = ToColor(BackColor)
+        If Not ToColor(BackColor).IsEmpty Then grid.BackgroundColor = ToColor(BackColor)
         grid.ColumnHeadersVisible = DaOrNet(ColumnHeadersVisible)
         grid.RowHeadersVisible = DaOrNet(RowHeadersVisible)
         grid.ColumnHeadersHeight = CInt(ColumnHeadersHeight)

@@ -2,7 +2,7 @@
 
 ''' <summary>
 ''' Runs the program as it runs itself, Start.Main on a thread of its own, once for the whole test
-''' run, and hands work to that thread. Answer runs work that opens modal windows and answers each.
+''' run, and hands work to that thread. Click clicks a button and answers each modal window it opens.
 ''' </summary>
 Public Module Program
     Private ReadOnly ui As New Lazy(Of Thread)(AddressOf Launch)
