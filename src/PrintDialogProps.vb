@@ -66,29 +66,27 @@ Public Class PrintDialogProps
     Public Sub PrintPage(sender As Object, e As PrintPageEventArgs)
         Dim settings = e.PageSettings.PrinterSettings
         Dim some = settings.PrintRange = PrintRange.SomePages
+        Dim content = Table().Props.Content()
+        Dim rows = content.Count - 1
         Using scratch As New Bitmap(1, 1), scratchGraphics = Graphics.FromImage(scratch)
             Do
                 page += 1
-                DrawPage(If(some AndAlso page < settings.FromPage, scratchGraphics, e.Graphics), e.PageBounds, Not CType(sender, PrintDocument).PrintController.IsPreview)
-            Loop While some AndAlso page < settings.FromPage AndAlso row < Lines().Count
+                DrawPage(If(some AndAlso page < settings.FromPage, scratchGraphics, e.Graphics), e.PageBounds, Not CType(sender, PrintDocument).PrintController.IsPreview, content)
+            Loop While some AndAlso page < settings.FromPage AndAlso row < rows
         End Using
-        e.HasMorePages = row < Lines().Count AndAlso Not (some AndAlso page >= settings.ToPage)
+        e.HasMorePages = row < rows AndAlso Not (some AndAlso page >= settings.ToPage)
     End Sub
 
-    ''' <summary>The table's rows to print: every row but the empty new-row line.</summary>
-    Private Function Lines() As List(Of DataGridViewRow)
-        Return Table().Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList()
-    End Function
-
-    Private Function Table() As DataGridView
+    Private Function Table() As runTl
         Return RunProj.GetObjFromUniqName(owner.MyObj.MyForm.obj.Props.Name & "." & PrintTable)
     End Function
 
     ''' <summary>
     ''' Lays the page out in hundredths of an inch, as the page bounds come. A preview draws it so; on
     ''' a printer Mono places text in points whatever the page unit, so there it is drawn in points.
+    ''' content is the table's headers, then its rows, as Content gives them.
     ''' </summary>
-    Private Sub DrawPage(g As Graphics, bounds As Rectangle, printer As Boolean)
+    Private Sub DrawPage(g As Graphics, bounds As Rectangle, printer As Boolean, content As List(Of String()))
         Dim scale = 1.0F
         If printer Then
             g.PageUnit = GraphicsUnit.Point
@@ -96,8 +94,7 @@ Public Class PrintDialogProps
         End If
         Dim place = Function(x As Single, y As Single, width As Single, height As Single) New RectangleF(x * scale, y * scale, width * scale, height * scale)
         Dim area = Rectangle.FromLTRB(bounds.Left + CInt(PaddingLeft), bounds.Top + CInt(PaddingTop), bounds.Right - CInt(PaddingRight), bounds.Bottom - CInt(PaddingBottom))
-        Dim columns = Table().Columns.Cast(Of DataGridViewColumn).ToList()
-        Dim rows = Lines()
+        Dim widths = Table().Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.Width).ToList()
         Using font = ToFont(FontFamily, FontSize, FontBold, FontItalic, FontStrikeout, FontUnderline),
               brush As New SolidBrush(ToColor(DialogColor)), pen As New Pen(ToColor(DialogColor))
             Dim height = font.GetHeight(100) + 4
@@ -107,10 +104,10 @@ Public Class PrintDialogProps
                 y += height * 2
             End If
             Dim x0 = area.Left
-            If DaOrNet(TableOnCenter) Then x0 += (area.Width - columns.Sum(Function(c) c.Width)) \ 2
-            Dim drawRow = Sub(cells As IEnumerable(Of String))
+            If DaOrNet(TableOnCenter) Then x0 += (area.Width - widths.Sum()) \ 2
+            Dim drawRow = Sub(cells As String())
                               Dim x = x0
-                              For Each pair In columns.Zip(cells, Function(c, text) New With {c.Width, text})
+                              For Each pair In widths.Zip(cells, Function(width, text) New With {width, text})
                                   Dim cell = place(x, y, pair.Width, height)
                                   g.DrawRectangle(pen, cell.X, cell.Y, cell.Width, cell.Height)
                                   g.DrawString(pair.text, font, brush, cell)
@@ -118,9 +115,9 @@ Public Class PrintDialogProps
                               Next
                               y += height
                           End Sub
-            drawRow(columns.Select(Function(c) c.HeaderText))
-            While row < rows.Count AndAlso y + height <= area.Bottom
-                drawRow(rows(row).Cells.Cast(Of DataGridViewCell).Select(Function(c) Convert.ToString(c.Value)))
+            drawRow(content(0))
+            While row < content.Count - 1 AndAlso y + height <= area.Bottom
+                drawRow(content(row + 1))
                 row += 1
             End While
         End Using

@@ -98,14 +98,16 @@ Public Class TableProps
         Fill(IO.File.ReadAllLines(Path.Combine(RunProj.pPath, file)).Select(Function(line) line.Split(ControlChars.Tab)).ToList())
     End Sub
 
-    ''' <summary>Writes the headers and every row but the empty new-row line.</summary>
     Public Sub Savetable(file As String)
-        Dim lines As New List(Of String) From {String.Join(ControlChars.Tab, grid.Columns.Cast(Of DataGridViewColumn).Select(Function(column) column.HeaderText))}
-        For Each row As DataGridViewRow In grid.Rows
-            If Not row.IsNewRow Then lines.Add(String.Join(ControlChars.Tab, row.Cells.Cast(Of DataGridViewCell).Select(Function(cell) Convert.ToString(cell.Value))))
-        Next
-        IO.File.WriteAllLines(Path.Combine(RunProj.pPath, file), lines)
+        IO.File.WriteAllLines(Path.Combine(RunProj.pPath, file), Content().Select(Function(line) String.Join(ControlChars.Tab, line)))
     End Sub
+
+    ''' <summary>The headers, then every row but the empty new-row line, as text: what Savetable writes and Print dialog prints.</summary>
+    Friend Function Content() As List(Of String())
+        Dim lines As New List(Of String()) From {grid.Columns.Cast(Of DataGridViewColumn).Select(Function(column) column.HeaderText).ToArray()}
+        lines.AddRange(grid.Rows.Cast(Of DataGridViewRow).Where(Function(row) Not row.IsNewRow).Select(Function(row) row.Cells.Cast(Of DataGridViewCell).Select(Function(cell) Convert.ToString(cell.Value)).ToArray()))
+        Return lines
+    End Function
 
     ''' <summary>Replaces the table's columns and rows: the first line gives the headers.</summary>
     Private Sub Fill(lines As List(Of String()))
