@@ -977,7 +977,10 @@ End If
 Dim pSobyt As New PropertysSobyt(Window10OpenButton0.MyObj, e, Nothing, "Click")
 RunProj.GetObjFromUniqName("Window1.Open dialog1").Props.Showdialog()
 ' A cancelled dialog leaves the handler before any file is read.
-If returnBoolean(RunProj.GetObjFromUniqName("Window1.Open dialog1").Props.Wascancel) Then Exit Sub
+If returnBoolean(RunProj.GetObjFromUniqName("Window1.Open dialog1").Props.Wascancel) Then
+pSobyt.Zavershit()
+Exit Sub
+End If
 ' Both sides go through UCase, so ".XLSX" also opens as a workbook. Every other extension is read
 ' with Opentable.
 If returnBoolean(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.Open dialog1").Props.Filename)) = UCase(".xlsx")) Then
@@ -1001,7 +1004,10 @@ Exit Sub
 End If
 Dim pSobyt As New PropertysSobyt(Window10SaveButton0.MyObj, e, Nothing, "Click")
 RunProj.GetObjFromUniqName("Window1.Save dialog1").Props.Showdialog()
-If returnBoolean(RunProj.GetObjFromUniqName("Window1.Save dialog1").Props.Wascancel) Then Exit Sub
+If returnBoolean(RunProj.GetObjFromUniqName("Window1.Save dialog1").Props.Wascancel) Then
+pSobyt.Zavershit()
+Exit Sub
+End If
 ' The file is written under whatever name the user chose. No extension is added or checked here.
 RunProj.GetObjFromUniqName("Window1.Table1").Props.Savetable(RunProj.GetObjFromUniqName("Window1.Save dialog1").Props.Filename)
 pSobyt.Zavershit()
