@@ -69,9 +69,9 @@ Public Module RunTime
 
     ''' <summary>A font from the design values of a control or dialog.</summary>
     Friend Function ToFont(family As String, size As String, bold As String, italic As String, strikeout As String, underline As String) As Font
-        Dim style = If(DaOrNet(bold), FontStyle.Bold, 0) Or If(DaOrNet(italic), FontStyle.Italic, 0) Or
-            If(DaOrNet(strikeout), FontStyle.Strikeout, 0) Or If(DaOrNet(underline), FontStyle.Underline, 0)
-        Return New Font(family, CSng(size), CType(style, FontStyle))
+        Dim style = If(DaOrNet(bold), FontStyle.Bold, FontStyle.Regular) Or If(DaOrNet(italic), FontStyle.Italic, FontStyle.Regular) Or
+            If(DaOrNet(strikeout), FontStyle.Strikeout, FontStyle.Regular) Or If(DaOrNet(underline), FontStyle.Underline, FontStyle.Regular)
+        Return New Font(family, CSng(size), style)
     End Function
 End Module
 
